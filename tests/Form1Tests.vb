@@ -87,8 +87,9 @@ Public Class Form1Tests
         Return Path.GetFullPath("voice.wav")
     End Function
 
+    ' The length of a WAV file; 0 while sox has not yet written its header.
     Private Shared Function Seconds(file As String) As Double
-        Return Double.Parse(Run("soxi", "-D " & file), Globalization.CultureInfo.InvariantCulture)
+        Return Val(Run("soxi", "-D " & file))
     End Function
 
     Private Shared Sub WaitFor(condition As Func(Of Boolean))
