@@ -87,7 +87,7 @@ Public Class Form1Tests
         Return Path.GetFullPath("voice.wav")
     End Function
 
-    ' The length of a WAV file; 0 while sox has not yet written its header.
+    ' The length of a WAV file; 0 while it is missing or sox has not yet written its header.
     Private Shared Function Seconds(file As String) As Double
         Return Val(Run("soxi", "-D " & file))
     End Function
@@ -141,7 +141,7 @@ Public Class Form1Tests
         Find("Alpha").Text = "1.5"
         Click("Button1")
         Assert.Equal("voice_1.5.wav", Find("OutputFile").Text)
-        WaitFor(Function() File.Exists("voice_1.5.wav") AndAlso Seconds("voice_1.5.wav") > 2.9)
+        WaitFor(Function() Seconds("voice_1.5.wav") > 2.9)
         Assert.InRange(Seconds("voice_1.5.wav"), 2.9, 3.1)
     End Sub
 
@@ -185,7 +185,7 @@ Public Class Form1Tests
         Pick(MakeWav())
         Find("Alpha").Text = "0.5"
         Click("Button1")
-        WaitFor(Function() File.Exists("voice_0.5.wav") AndAlso Seconds("voice_0.5.wav") > 0.9)
+        WaitFor(Function() Seconds("voice_0.5.wav") > 0.9)
         Click("Button5")
         AssertPlayed("voice_0.5.wav")
         Click("Button4")
@@ -201,7 +201,7 @@ Public Class Form1Tests
     Public Sub DisplayCopiesTheOutputTo2WavAndStartsTheViewer()
         Pick(MakeWav())
         Click("Button1")
-        WaitFor(Function() File.Exists("voice_1.wav") AndAlso Seconds("voice_1.wav") > 1.9)
+        WaitFor(Function() Seconds("voice_1.wav") > 1.9)
         Click("Button6")
         Assert.Equal(File.ReadAllBytes("voice_1.wav"), File.ReadAllBytes("2.wav"))
         WaitFor(AddressOf ViewerRuns)
@@ -224,7 +224,7 @@ Public Class Form1Tests
     Public Sub ClosingRemovesTheFilesItMade()
         Pick(MakeWav())
         Click("Button1")
-        WaitFor(Function() File.Exists("voice_1.wav") AndAlso Seconds("voice_1.wav") > 1.9)
+        WaitFor(Function() Seconds("voice_1.wav") > 1.9)
         Click("Button6")
         Window.Close()
         Assert.Equal({"voice.wav"}, Directory.GetFiles(".").Select(Function(f) Path.GetFileName(f)))
