@@ -17,6 +17,10 @@ Public Class Form1
             MessageBox.Show("Please select input file before conversion.")
             Exit Sub
         End If
+        If Not IsNumeric(Alpha.Text) Then
+            MessageBox.Show("Please enter a numeric ratio before conversion.")
+            Exit Sub
+        End If
         ' Only the latest output name is kept, so the previous result is removed before it is
         ' replaced.
         If File.Exists(OutFile) Then File.Delete(OutFile)
@@ -32,10 +36,12 @@ Public Class Form1
         Console.WriteLine(Alpha.Text)
         OutputFile.Text = ""
         ' For example, input "voice" with ratio 1.5 gives "voice_1.5.wav", a relative path.
+        InFileName = Path.GetFileNameWithoutExtension(InputFile.Text)
         OutFile = InFileName & "_" & Alpha.Text & ".wav"
         OutputFile.AppendText(OutFile)
-        ' The converter always reads the fixed name 1.wav, made when the input was picked. Shell
+        ' The converter always reads the fixed name 1.wav, a copy of the input file. Shell
         ' returns without waiting, so the output file may not exist yet when this handler ends.
+        File.Copy(InputFile.Text, "1.wav", True)
         Shell("tsmc 1.wav """ & OutFile & """ " & Alpha.Text, vbNormalFocus)
         Console.WriteLine("tsmc 1.wav " & OutFile & " " & Alpha.Text)
     End Sub

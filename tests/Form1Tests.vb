@@ -155,6 +155,8 @@ Public Class Form1Tests
         Assert.Equal("4", Find("Alpha").Text)
         Assert.Equal(400, CType(Find("TrackBar1"), TrackBar).Value)
         Assert.False(File.Exists("voice_1.wav"))
+        Find("Alpha").Text = ""
+        Assert.Equal("Please enter a numeric ratio before conversion.", Click("Button1"))
     End Sub
 
     ' The data of a WAV file, after its 44-byte header.
