@@ -46,25 +46,25 @@ Public Class Form1
         Console.WriteLine("tsmc 1.wav " & OutFile & " " & Alpha.Text)
     End Sub
     Private Sub InputFile_Click(sender As Object, e As EventArgs) Handles InputFile.Click
-        Dim s As New OpenFileDialog()
-        s.FileName = "default.html"
-        s.Filter =
+        Dim dialog As New OpenFileDialog()
+        dialog.FileName = "default.html"
+        dialog.Filter =
         "HTMLファイル(*.html;*.htm)|*.html;*.htm|すべてのファイル(*.*)|*.wav"
         ' Index 2 selects the second filter pair, which lists only *.wav files.
-        s.FilterIndex = 2
-        s.Title = "開くファイルを選択してください"
-        s.RestoreDirectory = True
-        s.CheckFileExists = True
-        s.CheckPathExists = True
-        If s.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Console.WriteLine(s.FileName)
-            InFile = Path.GetFullPath(s.FileName)
+        dialog.FilterIndex = 2
+        dialog.Title = "開くファイルを選択してください"
+        dialog.RestoreDirectory = True
+        dialog.CheckFileExists = True
+        dialog.CheckPathExists = True
+        If dialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            Console.WriteLine(dialog.FileName)
+            InFile = Path.GetFullPath(dialog.FileName)
             InputFile.Text = ""
             InputFile.AppendText(InFile)
             ' The selected file is copied under a fixed name in the current directory, overwriting
             ' any earlier copy. It is deleted on closing.
             File.Copy(InFile, "1.wav", True)
-            InFileName = Path.GetFileNameWithoutExtension(s.FileName)
+            InFileName = Path.GetFileNameWithoutExtension(dialog.FileName)
         End If
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
